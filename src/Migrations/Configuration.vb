@@ -1,0 +1,59 @@
+Imports System.Data.Entity
+Imports System.Data.Entity.Migrations
+Imports Escola_Lanvevio.Lanvevio.Models
+
+Namespace Migrations
+    Friend NotInheritable Class Configuration
+        Inherits DbMigrationsConfiguration(Of EscolaContext)
+
+        Public Sub New()
+            ' Schema changes happen only through explicit migrations like the initial one.
+            AutomaticMigrationsEnabled = False
+        End Sub
+
+        Protected Overrides Sub Seed(ByVal context As EscolaContext)
+            context.Alunos.AddOrUpdate(New Aluno() {
+            New Aluno() With {.Nome = "Marcos", .Sobrenome = "Paulo Teixeira", .Ano = AnoAcademico.Segundanista},
+            New Aluno() With {.Nome = "Beatriz", .Sobrenome = "Helena Moraes", .Ano = AnoAcademico.Segundanista},
+            New Aluno() With {.Nome = "Artur", .Sobrenome = "Geraldes", .Ano = AnoAcademico.Calouro},
+            New Aluno() With {.Nome = "Paula", .Sobrenome = "Melado", .Ano = AnoAcademico.Calouro},
+            New Aluno() With {.Nome = "Yan", .Sobrenome = "Li", .Ano = AnoAcademico.Junior},
+            New Aluno() With {.Nome = "Tiago", .Sobrenome = "Moraes Filho", .Ano = AnoAcademico.Junior},
+            New Aluno() With {.Nome = "Laura", .Sobrenome = "Mendonça", .Ano = AnoAcademico.Senior},
+            New Aluno() With {.Nome = "Renato Luis", .Sobrenome = "Lanvevio", .Ano = AnoAcademico.Senior}
+        })
+            ' Saved here so the students get their identity IDs before enrolments refer to them.
+            context.SaveChanges()
+
+            ' Engenharia appears twice and becomes two courses with separate IDs, 2 and 3, each
+            ' used by its own enrolments.
+            context.Cursos.AddOrUpdate(New Curso() {
+            New Curso() With {.Titulo = "Química", .Creditos = 3},
+            New Curso() With {.Titulo = "Engenharia", .Creditos = 3},
+            New Curso() With {.Titulo = "Engenharia", .Creditos = 3},
+            New Curso() With {.Titulo = "Cálculo", .Creditos = 4},
+            New Curso() With {.Titulo = "Trigonometria", .Creditos = 4},
+            New Curso() With {.Titulo = "História", .Creditos = 3},
+            New Curso() With {.Titulo = "Literatura", .Creditos = 4}
+        })
+            context.SaveChanges()
+            ' The AlunoID and CursoID values assume identities were handed out from 1 in the
+            ' listed order, e.g. Marcos is 1 and Química is 1.
+            context.Matriculas.AddOrUpdate(
+            New Matricula() With {.AlunoID = 1, .CursoID = 1, .Grau = 1D},
+            New Matricula() With {.AlunoID = 1, .CursoID = 2, .Grau = 3D},
+            New Matricula() With {.AlunoID = 1, .CursoID = 3, .Grau = 1D},
+            New Matricula() With {.AlunoID = 2, .CursoID = 4, .Grau = 2D},
+            New Matricula() With {.AlunoID = 2, .CursoID = 5, .Grau = 4D},
+            New Matricula() With {.AlunoID = 2, .CursoID = 6, .Grau = 4D},
+            New Matricula() With {.AlunoID = 3, .CursoID = 1},
+            New Matricula() With {.AlunoID = 4, .CursoID = 1},
+            New Matricula() With {.AlunoID = 4, .CursoID = 2, .Grau = 4D},
+            New Matricula() With {.AlunoID = 5, .CursoID = 3, .Grau = 3D},
+            New Matricula() With {.AlunoID = 6, .CursoID = 4},
+            New Matricula() With {.AlunoID = 7, .CursoID = 5, .Grau = 2D}
+            )
+            context.SaveChanges()
+        End Sub
+    End Class
+End Namespace
