@@ -5,7 +5,8 @@ set -e
 if ! command -v mariadbd >/dev/null; then
     apt-get update -q && DEBIAN_FRONTEND=noninteractive apt-get install -y -q mariadb-server
 fi
-if ! mariadb-admin ping >/dev/null 2>&1; then
+if ! mariadb -Nse "SELECT @@old_mode" 2>/dev/null | grep -q NO_NULL_COLLATION_IDS; then
+    mariadb-admin shutdown 2>/dev/null || true
     mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld
     mariadbd --user=mysql --bind-address=127.0.0.1 --port=3306 --character-set-server=utf8mb4 \
         --old-mode=UTF8_IS_UTF8MB3,NO_NULL_COLLATION_IDS >/tmp/mariadb.log 2>&1 &
