@@ -11,7 +11,7 @@ Public Class BancoTests
     End Function
 
     <Fact>
-    Public Sub MigracaoCriaAsTabelasComASementeEDesfeitaApagaAs()
+    Public Sub MigracaoCriaAsTabelasComASementeQueNaoSeRepeteEDesfeitaApagaAs()
         Dim migrador = BancoNovo()
         Using contexto As New EscolaContext()
             Assert.Equal(8, contexto.Alunos.Count())
@@ -21,6 +21,12 @@ Public Class BancoTests
             Dim marcos = contexto.Alunos.Find(1)
             Assert.Equal("Marcos", marcos.Nome)
             Assert.Equal({1D, 3D, 1D}, marcos.Matriculas.OrderBy(Function(m) m.CursoID).Select(Function(m) m.Grau.Value))
+        End Using
+
+        ' A later update runs Seed again; it finds its rows and adds none.
+        migrador.Update()
+        Using contexto As New EscolaContext()
+            Assert.Equal({8, 7, 12}, {contexto.Alunos.Count(), contexto.Cursos.Count(), contexto.Matriculas.Count()})
         End Using
 
         migrador.Update("0")

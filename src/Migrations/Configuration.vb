@@ -12,15 +12,17 @@ Namespace Migrations
         End Sub
 
         Protected Overrides Sub Seed(ByVal context As EscolaContext)
+            ' Students and courses name their keys, and enrolments are matched on student and course, so
+            ' that AddOrUpdate finds these rows when Seed runs again on a later update.
             context.Alunos.AddOrUpdate(New Aluno() {
-            New Aluno() With {.Nome = "Marcos", .Sobrenome = "Paulo Teixeira", .Ano = AnoAcademico.Segundanista},
-            New Aluno() With {.Nome = "Beatriz", .Sobrenome = "Helena Moraes", .Ano = AnoAcademico.Segundanista},
-            New Aluno() With {.Nome = "Artur", .Sobrenome = "Geraldes", .Ano = AnoAcademico.Calouro},
-            New Aluno() With {.Nome = "Paula", .Sobrenome = "Melado", .Ano = AnoAcademico.Calouro},
-            New Aluno() With {.Nome = "Yan", .Sobrenome = "Li", .Ano = AnoAcademico.Junior},
-            New Aluno() With {.Nome = "Tiago", .Sobrenome = "Moraes Filho", .Ano = AnoAcademico.Junior},
-            New Aluno() With {.Nome = "Laura", .Sobrenome = "Mendonça", .Ano = AnoAcademico.Senior},
-            New Aluno() With {.Nome = "Renato Luis", .Sobrenome = "Lanvevio", .Ano = AnoAcademico.Senior}
+            New Aluno() With {.AlunoID = 1, .Nome = "Marcos", .Sobrenome = "Paulo Teixeira", .Ano = AnoAcademico.Segundanista},
+            New Aluno() With {.AlunoID = 2, .Nome = "Beatriz", .Sobrenome = "Helena Moraes", .Ano = AnoAcademico.Segundanista},
+            New Aluno() With {.AlunoID = 3, .Nome = "Artur", .Sobrenome = "Geraldes", .Ano = AnoAcademico.Calouro},
+            New Aluno() With {.AlunoID = 4, .Nome = "Paula", .Sobrenome = "Melado", .Ano = AnoAcademico.Calouro},
+            New Aluno() With {.AlunoID = 5, .Nome = "Yan", .Sobrenome = "Li", .Ano = AnoAcademico.Junior},
+            New Aluno() With {.AlunoID = 6, .Nome = "Tiago", .Sobrenome = "Moraes Filho", .Ano = AnoAcademico.Junior},
+            New Aluno() With {.AlunoID = 7, .Nome = "Laura", .Sobrenome = "Mendonça", .Ano = AnoAcademico.Senior},
+            New Aluno() With {.AlunoID = 8, .Nome = "Renato Luis", .Sobrenome = "Lanvevio", .Ano = AnoAcademico.Senior}
         })
             ' Saved here so the students get their identity IDs before enrolments refer to them.
             context.SaveChanges()
@@ -28,18 +30,18 @@ Namespace Migrations
             ' Engenharia appears twice and becomes two courses with separate IDs, 2 and 3, each
             ' used by its own enrolments.
             context.Cursos.AddOrUpdate(New Curso() {
-            New Curso() With {.Titulo = "Química", .Creditos = 3},
-            New Curso() With {.Titulo = "Engenharia", .Creditos = 3},
-            New Curso() With {.Titulo = "Engenharia", .Creditos = 3},
-            New Curso() With {.Titulo = "Cálculo", .Creditos = 4},
-            New Curso() With {.Titulo = "Trigonometria", .Creditos = 4},
-            New Curso() With {.Titulo = "História", .Creditos = 3},
-            New Curso() With {.Titulo = "Literatura", .Creditos = 4}
+            New Curso() With {.CursoID = 1, .Titulo = "Química", .Creditos = 3},
+            New Curso() With {.CursoID = 2, .Titulo = "Engenharia", .Creditos = 3},
+            New Curso() With {.CursoID = 3, .Titulo = "Engenharia", .Creditos = 3},
+            New Curso() With {.CursoID = 4, .Titulo = "Cálculo", .Creditos = 4},
+            New Curso() With {.CursoID = 5, .Titulo = "Trigonometria", .Creditos = 4},
+            New Curso() With {.CursoID = 6, .Titulo = "História", .Creditos = 3},
+            New Curso() With {.CursoID = 7, .Titulo = "Literatura", .Creditos = 4}
         })
             context.SaveChanges()
             ' The AlunoID and CursoID values assume identities were handed out from 1 in the
             ' listed order, e.g. Marcos is 1 and Química is 1.
-            context.Matriculas.AddOrUpdate(
+            context.Matriculas.AddOrUpdate(Function(m) New With {m.AlunoID, m.CursoID},
             New Matricula() With {.AlunoID = 1, .CursoID = 1, .Grau = 1D},
             New Matricula() With {.AlunoID = 1, .CursoID = 2, .Grau = 3D},
             New Matricula() With {.AlunoID = 1, .CursoID = 3, .Grau = 1D},
